@@ -21,9 +21,9 @@ Public Module GlobalVariables
     ''' <summary>
     ''' The ByRef argument is overwritten only when Object.Equals reports a difference.
     ''' </summary>
-    Friend Function SetIfChanged(Of T)(value As T, ByRef newValue As T) As Boolean
-        If Not Object.Equals(value, newValue) Then
-            newValue = value
+    Friend Function SetIfChanged(Of T)(value As T, ByRef target As T) As Boolean
+        If Not Object.Equals(value, target) Then
+            target = value
             Return True
         End If
 
